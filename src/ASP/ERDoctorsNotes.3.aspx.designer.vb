@@ -6,87 +6,6 @@ Namespace ASP
 Partial Public Class emr_erdoctorsnotes_aspx
     Inherits Global.EMR_ERDoctorsNotes
 
-    '''<summary>
-    '''rptInsusion control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents rptInsusion As Global.System.Web.UI.WebControls.Repeater
-
-    '''<summary>
-    '''Hidden5 control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents Hidden5 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''Hidden6 control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents Hidden6 As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''MsgDivInfusion control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents MsgDivInfusion As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''UpdatePanel4 control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents UpdatePanel4 As Global.System.Web.UI.UpdatePanel
-
-    '''<summary>
-    '''hdnChanged control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hdnChanged As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''btSave control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents btSave As Global.System.Web.UI.WebControls.Button
-
-    '''<summary>
-    '''btnMedicationData control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents btnMedicationData As Global.System.Web.UI.HtmlControls.HtmlInputButton
-
-    '''<summary>
-    '''form1 control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents form1 As Global.System.Web.UI.HtmlControls.HtmlForm
-
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control144() As HtmlTableCell
         Dim result As HtmlTableCell
@@ -597,6 +516,9 @@ Partial Public Class emr_erdoctorsnotes_aspx
         pharmacyCode = __BuildControlhidPharmacyCode()
         parser.AddParsedSubObject(pharmacyCode)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        <div id=""DivMain_container"">" & vbCrLf & "            <div class=""contents_container"" id=""contents_container"">" & vbCrLf & vbCrLf & "                "))
+        Dim __scriptManager As ScriptManager
+        __scriptManager = Me.__BuildControlScriptManager1()
+        parser.AddParsedSubObject(__scriptManager)
         panel1 = __BuildControlupdatepanel1()
         parser.AddParsedSubObject(panel1)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))

@@ -190,11 +190,8 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control8(ByVal __ctrl As Control)
-            Dim __scriptManager As ScriptManager
             Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
-            __scriptManager = Me.__BuildControlScriptManager1()
-            __parser.AddParsedSubObject(__scriptManager)
             __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(23660, 555, True))
         End Sub
 
