@@ -454,7 +454,7 @@ Public Class EMR_ERDoctorsNotes
                         If objDr("ItemCode").ToString <> String.Empty Then
                             If _objPrescriptionBLL.ValidatePrescribtion(Request("PT_NO"), objDr("GenericCode").ToString, objDr("ItemCode").ToString,
                                                             "", "", "", "", False) Then
-                                If objDtNew.Select("Slno='" & CType(.FindControl("hidFootSlno"), HtmlControls.HtmlInputHidden).Value & "'").Count = 0 And Not hdnInfEdit.Value = "E" Then
+                                If objDtNew.Select("Slno='" & CType(.FindControl("hidFootSlno"), HtmlControls.HtmlInputHidden).Value & "'").Count = 0 And Not hdnMode.Value = "E" Then
                                     objDtNew.Rows.Add(objDr)
                                 End If
                             Else

@@ -43,6 +43,14 @@ Public Class MedicationTests
     End Sub
 
     <Fact>
+    Public Sub AddIsNotHeldBackByAnInfusionBeingEdited()
+        Dim page As New PageClient(NewVisit())
+        page.Post(page.Footer("rptInsusion", "imgAdd"), "txtFootFluidType=Dextrose 5%", "hidFootFluidTypeCode=3", "txtInfTime=1 hr", "txtAdditives=None", "txtMedTIme=09:00")
+        page.Post("rptInsusion$ctl01$imgEdit")
+        Assert.Equal("Paracetamol", Assert.Single(Add(page, Paracetamol).Rows("rptItemSelection"))(2))
+    End Sub
+
+    <Fact>
     Public Sub DeleteDropsAnUnsavedRowAndHidesASavedOne()
         Dim visitNo = NewVisit()
         SavedMedication(visitNo, 1, "IT09", "Cetirizine")
