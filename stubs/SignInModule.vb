@@ -1,8 +1,6 @@
 ' Stand-in for the larger program's sign-in, which is not part of this page: when the session
 ' has no user, it signs in the user that the SignInUser setting of web.config names, as that
 ' sign-in would, setting Session UserCode, username and HoCode from the user's profile.
-Imports System.Web
-
 Public Class SignInModule
     Implements IHttpModule
 

@@ -1,5 +1,3 @@
-Imports System.Net.Http
-Imports System.Text.RegularExpressions
 Imports MySqlConnector
 
 ''' <summary>The test's own rows in the started database: each test works on a visit of its own.</summary>

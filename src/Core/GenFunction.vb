@@ -1,5 +1,3 @@
-Imports System.Globalization
-
 Namespace Cylaza.Sysatro.CAS.Core
 
     Public Class GenFunction
