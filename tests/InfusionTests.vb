@@ -1,6 +1,6 @@
 Public Class InfusionTests
 
-    Private Shared ReadOnly Saline As String() = {"txtFluidType=Normal Saline 0.9%", "txtFootFluidType=Normal Saline 0.9%", "hidFootFluidTypeCode=1",
+    Public Shared ReadOnly Saline As String() = {"txtFluidType=Normal Saline 0.9%", "txtFootFluidType=Normal Saline 0.9%", "hidFootFluidTypeCode=1",
         "txtInfTime=30 min", "txtAdditives=KCl", "txtMedTIme=09:00"}
 
     Private Shared Function Add(ByVal page As PageClient, ByVal ParamArray fields() As String) As PageClient

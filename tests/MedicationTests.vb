@@ -45,7 +45,7 @@ Public Class MedicationTests
     <Fact>
     Public Sub AddIsNotHeldBackByAnInfusionBeingEdited()
         Dim page As New PageClient(NewVisit())
-        page.Post(page.Footer("rptInsusion", "imgAdd"), "txtFootFluidType=Dextrose 5%", "hidFootFluidTypeCode=3", "txtInfTime=1 hr", "txtAdditives=None", "txtMedTIme=09:00")
+        page.Post(page.Footer("rptInsusion", "imgAdd"), InfusionTests.Saline)
         page.Post("rptInsusion$ctl01$imgEdit")
         Assert.Equal("Paracetamol", Assert.Single(Add(page, Paracetamol).Rows("rptItemSelection"))(2))
     End Sub

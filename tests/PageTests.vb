@@ -43,12 +43,12 @@ Public Class PageTests
         page.Post("rptItemSelection$ctl02$imgDelete")
         page.Post(page.Footer("rptItemSelection", "imgAdd"), "txtGeneric=Cetirizine", "txtFootGenericCode=CTZ", "txtMedicine=Alerid", "txtFootItemCode=IT03",
                   "txtDosage=1", "txtUOM=Tablet", "hidFootUOMCode=TAB", "txtRoute=Oral", "txtFootRouteCode=PO", "txtMedTIme=11:00")
-        page.Post(page.Footer("rptInsusion", "imgAdd"), "txtFootFluidType=Dextrose 5%", "hidFootFluidTypeCode=3", "txtInfTime=1 hr", "txtAdditives=None", "txtMedTIme=09:00")
+        page.Post(page.Footer("rptInsusion", "imgAdd"), InfusionTests.Saline)
         page.Post("btSave").Post("btSave")
         Dim opn = OpnKey(visitNo)
         Assert.Equal("1:3:0|2:1:1|3:1:0:IT03:U001:2026-12-15", Scalar("SELECT GROUP_CONCAT(CONCAT_WS(':', ITEM_SLNO, DOSAGE, REMOVED, " &
             "IF(ITEM_SLNO = 3, CONCAT_WS(':', ITEM_CODE, US_CODE, VISIT_DATE), NULL)) ORDER BY ITEM_SLNO SEPARATOR '|') FROM ER_MEDICATION WHERE OPN_KEY = @p0", opn))
-        Assert.Equal("1:3:None:U001", Scalar("SELECT GROUP_CONCAT(CONCAT_WS(':', SLNO, FLUID_CODE, ADDITIVES, USER_CODE)) FROM ER_INFUSION WHERE OPN_KEY = @p0", opn))
+        Assert.Equal("1:1:KCl:U001", Scalar("SELECT GROUP_CONCAT(CONCAT_WS(':', SLNO, FLUID_CODE, ADDITIVES, USER_CODE)) FROM ER_INFUSION WHERE OPN_KEY = @p0", opn))
         Assert.Equal({"Paracetamol", "Cetirizine"}, page.Rows("rptItemSelection").Select(Function(r) r(2)))
         Assert.Contains("ShowSuccess()", page.Html)
     End Sub
@@ -58,7 +58,7 @@ Public Class PageTests
         Dim visitNo = NewVisit()
         SavedMedication(visitNo, 1, "IT01", "Paracetamol")
         Dim page As New PageClient(visitNo)
-        page.Post(page.Footer("rptInsusion", "imgAdd"), "txtFootFluidType=Dextrose 5%", "hidFootFluidTypeCode=3", "txtInfTime=1 hr", "txtAdditives=None", "txtMedTIme=09:00")
+        page.Post(page.Footer("rptInsusion", "imgAdd"), InfusionTests.Saline)
         SavedMedication(visitNo, 2, "IT02", "Ibuprofen")
         page.Post("btnMedicationData")
         Assert.Equal({"Paracetamol", "Ibuprofen"}, page.Rows("rptItemSelection").Select(Function(r) r(2)))
