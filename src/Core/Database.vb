@@ -28,10 +28,10 @@ Namespace Cylaza.Sysatro.CAS.Core
             Return dt
         End Function
 
-        ''' <summary>Runs the command in the transaction and gives back the first value it selects, if any.</summary>
-        Public Function Execute(ByVal tx As MySqlTransaction, ByVal sql As String, ByVal ParamArray values() As Object) As Object
-            Return Command(tx.Connection, tx, sql, values).ExecuteScalar()
-        End Function
+        ''' <summary>Runs the command in the transaction.</summary>
+        Public Sub Execute(ByVal tx As MySqlTransaction, ByVal sql As String, ByVal ParamArray values() As Object)
+            Command(tx.Connection, tx, sql, values).ExecuteNonQuery()
+        End Sub
 
         ''' <summary>Runs work in one transaction: committed when it returns, rolled back when it throws.</summary>
         Public Sub InTransaction(ByVal work As Action(Of MySqlTransaction))
