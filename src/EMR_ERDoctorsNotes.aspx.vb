@@ -214,7 +214,7 @@ Public Class EMR_ERDoctorsNotes
                     erMedDto.GenericCode = CType(.Items(i).FindControl("hidGenericCode"), HtmlControls.HtmlInputHidden).Value
                     erMedDto.Dosage = Val(CType(.Items(i).FindControl("hidDosage"), HtmlControls.HtmlInputHidden).Value)
                     erMedDto.UOM = CType(.Items(i).FindControl("hidUOMCode"), HtmlControls.HtmlInputHidden).Value
-                    erMedDto.Remarks = CType(.Items(i).FindControl("hidRemarks"), HtmlControls.HtmlInputHidden).Value.Replace("'", "''")
+                    erMedDto.Remarks = CType(.Items(i).FindControl("hidRemarks"), HtmlControls.HtmlInputHidden).Value
                     erMedDto.Route = CType(.Items(i).FindControl("hidRoute"), HtmlControls.HtmlInputHidden).Value
                     erMedDto.MedicineName = CType(.Items(i).FindControl("hidMedicineName"), HtmlControls.HtmlInputHidden).Value
                     erMedDto.Saved = IIf(Val(CType(.Items(i).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value) = 0, False, True)
@@ -249,7 +249,7 @@ Public Class EMR_ERDoctorsNotes
                     erInfDto.OrderedDR = Request("DoCode")
                     erInfDto.UserCode = CType(Session("UserCode"), String)
                     erInfDto.InfTime = CType(.Items(i).FindControl("hidInfTime"), HtmlControls.HtmlInputHidden).Value
-                    erInfDto.Additives = CType(.Items(i).FindControl("hidAdditives"), HtmlControls.HtmlInputHidden).Value.Replace("'", "''")
+                    erInfDto.Additives = CType(.Items(i).FindControl("hidAdditives"), HtmlControls.HtmlInputHidden).Value
 
                     erInfDto.Saved = IIf(Val(CType(.Items(i).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value) = 0, False, True)
                     erInfDto.Removed = IIf(Val(CType(.Items(i).FindControl("hidRemoved"), HtmlControls.HtmlInputHidden).Value) = 0, False, True)
@@ -258,11 +258,15 @@ Public Class EMR_ERDoctorsNotes
                 Next
             End With
 
-            blnStatus = objPres.SaveERInfusion(lstErInfusion, consultDto.OpnKey)
+            blnStatus = objPres.SaveERInfusion(lstErInfusion, consultDto.OpnKey) And blnStatus
             _genFun.RunScript(Me, "$('#MedicalHistory').contents().find('#btSave').trigger('click');", False)
             _genFun.RunScript(Me, "$('#LoadDiagnosis').contents().find('#btSave').trigger('click');", False)
             hdnChanged.Value = "N"
-            genFun.RunScript(Me, "ShowSuccess();", True)
+            If blnStatus Then
+                genFun.RunScript(Me, "ShowSuccess();", True)
+            Else
+                RunScript("ShowError('Error','ERDoctorsNOtes.aspx, Failed to save Data');")
+            End If
             Return blnStatus
         Catch ex As Exception
             genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
@@ -529,7 +533,7 @@ Public Class EMR_ERDoctorsNotes
                                 objDr("Remarks") = CType(.Items(i).FindControl("hidRemarks"), HtmlControls.HtmlInputHidden).Value
                                 objDr("ItemSlno") = CType(.Items(i).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value
                                 objDr("Saved") = CType(.Items(i).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value
-                                If e.CommandArgument = Val(CType(.Items(i).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value) And Val(CType(.Items(i).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value) = 1 Then
+                                If e.CommandArgument = Val(CType(.Items(i).FindControl("hdSlNo"), HtmlControls.HtmlInputHidden).Value) And Val(CType(.Items(i).FindControl("hidSaved"), HtmlControls.HtmlInputHidden).Value) = 1 Then
                                     objDr("Removed") = 1
                                 Else
                                     objDr("Removed") = CType(.Items(i).FindControl("hidRemoved"), HtmlControls.HtmlInputHidden).Value
@@ -682,6 +686,11 @@ Public Class EMR_ERDoctorsNotes
                 CType(rptItemSelection.Controls(0).Controls(0).FindControl("thhideHeader"), HtmlControls.HtmlTableCell).Visible = True
                 CType(rptItemSelection.Controls(0).Controls(0).FindControl("thhideHeader1"), HtmlControls.HtmlTableCell).Visible = True
                 CType(rptItemSelection.Controls(0).Controls(0).FindControl("thhideHeader2"), HtmlControls.HtmlTableCell).Visible = True
+                For Each itm As RepeaterItem In rptItemSelection.Items
+                    CType(itm.FindControl("tdhideItems"), HtmlControls.HtmlTableCell).Visible = True
+                    CType(itm.FindControl("tdhideItems1"), HtmlControls.HtmlTableCell).Visible = True
+                    CType(itm.FindControl("tdhideItems2"), HtmlControls.HtmlTableCell).Visible = True
+                Next
             End If
         End If
     End Sub
@@ -762,6 +771,7 @@ Public Class EMR_ERDoctorsNotes
                             objDr = objDt.NewRow
                             count = count + 1
                             objDr("SlNo") = count
+                            itemSlno = CType(.Items(i).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value
                             objDr("ItemSlno") = CType(.Items(i).FindControl("hidItemSlno"), HtmlControls.HtmlInputHidden).Value
                             objDr("InfTime") = CType(.Items(i).FindControl("hidInfTime"), HtmlControls.HtmlInputHidden).Value
                             objDr("FluidName") = CType(.Items(i).FindControl("hidFluidName"), HtmlControls.HtmlInputHidden).Value
@@ -1073,6 +1083,12 @@ Public Class EMR_ERDoctorsNotes
                     CType(rptInsusion.Controls(0).Controls(0).FindControl("tdEndTimeHdr"), HtmlControls.HtmlTableCell).Visible = True
                     CType(rptInsusion.Controls(0).Controls(0).FindControl("tdGvnByHdr"), HtmlControls.HtmlTableCell).Visible = True
                     CType(rptInsusion.Controls(0).Controls(0).FindControl("tdChkdByHdr"), HtmlControls.HtmlTableCell).Visible = True
+                    For Each itm As RepeaterItem In rptInsusion.Items
+                        CType(itm.FindControl("tdStartTimeItem"), HtmlControls.HtmlTableCell).Visible = True
+                        CType(itm.FindControl("tdEndTimeItem"), HtmlControls.HtmlTableCell).Visible = True
+                        CType(itm.FindControl("tdGvnByItem"), HtmlControls.HtmlTableCell).Visible = True
+                        CType(itm.FindControl("tdChkdByItem"), HtmlControls.HtmlTableCell).Visible = True
+                    Next
                 End If
             End If
         Catch ex As Exception
@@ -1082,7 +1098,11 @@ Public Class EMR_ERDoctorsNotes
     End Sub
 
     Protected Sub btSave_Click(sender As Object, e As EventArgs) Handles btSave.Click
-        FillAssesDTO()
+        If _objCaredeskBLL.loadERDischargeSummary(Request("DoCode"), Request("Pt_No"), Request("VisitNo"), Session("HoCode")).Rows.Count = 0 Then
+            FillAssesDTO()
+        Else
+            _genFun.RunScript(Me, "ShowError('Warning','Entry is not allowed as discharge summary is prepared.');", True)
+        End If
         LoadMedication()
         LoadInfusionDetails()
         _genFun.RunScript(Me, "$('#contents_container').animate({ scrollTop: $('#contents_container')[0].scrollHeight}, 1000);", True)

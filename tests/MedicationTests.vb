@@ -1,6 +1,6 @@
 Public Class MedicationTests
 
-    Private Shared ReadOnly Paracetamol As String() = {"txtGeneric=Paracetamol", "txtFootGenericCode=PCM", "txtMedicine=Dolo 650", "txtFootItemCode=IT01",
+    Public Shared ReadOnly Paracetamol As String() = {"txtGeneric=Paracetamol", "txtFootGenericCode=PCM", "txtMedicine=Dolo 650", "txtFootItemCode=IT01",
         "txtDosage=1", "txtUOM=Tablet", "hidFootUOMCode=TAB", "txtRoute=Oral", "txtFootRouteCode=PO", "txtMedTIme=10:30"}
 
     Private Shared Function Add(ByVal page As PageClient, ByVal ParamArray fields() As String) As PageClient
@@ -53,7 +53,7 @@ Public Class MedicationTests
     <Fact>
     Public Sub DeleteDropsAnUnsavedRowAndHidesASavedOne()
         Dim visitNo = NewVisit()
-        SavedMedication(visitNo, 1, "IT09", "Cetirizine")
+        SavedMedication(visitNo, 3, "IT09", "Cetirizine")
         Dim page = Add(New PageClient(visitNo), Paracetamol)
         page.Post("rptItemSelection$ctl02$imgDelete")
         Assert.Equal("Cetirizine", Assert.Single(page.Rows("rptItemSelection"))(2))

@@ -24,12 +24,22 @@ Public Class PageTests
     End Sub
 
     <Fact>
+    Public Sub OpenWritesTheQueryValuesEncoded()
+        Dim html = New HttpClient().GetStringAsync("http://127.0.0.1:8080/EMR/ERDoctorsNotes.aspx?DoCode=D'001&pt_no=P0001&VisitNo=1&VisitDate=15'12'2026").Result
+        Assert.DoesNotContain("D'001", html)
+        Assert.DoesNotContain("15'12'2026", html)
+    End Sub
+
+    <Fact>
     Public Sub OpenWithTheDischargeSummaryPreparedLocksEntry()
         Dim visitNo = NewVisit()
         Scalar("INSERT INTO ER_DISCHARGE_SUMMARY (DO_CODE, PT_NO, VSC_SLNO, HO_CODE) VALUES ('D001', 'P0001', @p0, 'H01')", visitNo)
         Dim page As New PageClient(visitNo)
         Assert.Equal("Y", page.Value("hidDischargePrepared"))
         Assert.Contains("ShowError('Warning','Entry is not allowed as discharge summary is prepared.')", page.Html)
+        page.Post(page.Footer("rptItemSelection", "imgAdd"), MedicationTests.Paracetamol).Post("btSave")
+        Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM ER_MEDICATION WHERE OPN_KEY = @p0", OpnKey(visitNo)))
+        Assert.DoesNotContain("ShowSuccess()", page.Html)
     End Sub
 
     <Fact>
@@ -42,15 +52,24 @@ Public Class PageTests
         page.Post(page.Footer("rptItemSelection", "imgAdd"), "txtDosage=3")
         page.Post("rptItemSelection$ctl02$imgDelete")
         page.Post(page.Footer("rptItemSelection", "imgAdd"), "txtGeneric=Cetirizine", "txtFootGenericCode=CTZ", "txtMedicine=Alerid", "txtFootItemCode=IT03",
-                  "txtDosage=1", "txtUOM=Tablet", "hidFootUOMCode=TAB", "txtRoute=Oral", "txtFootRouteCode=PO", "txtMedTIme=11:00")
+                  "txtDosage=1", "txtUOM=Tablet", "hidFootUOMCode=TAB", "txtRoute=Oral", "txtFootRouteCode=PO", "txtMedTIme=11:00", "txtRemarks=pt's own")
         page.Post(page.Footer("rptInsusion", "imgAdd"), InfusionTests.Saline)
         page.Post("btSave").Post("btSave")
         Dim opn = OpnKey(visitNo)
-        Assert.Equal("1:3:0|2:1:1|3:1:0:IT03:U001:2026-12-15", Scalar("SELECT GROUP_CONCAT(CONCAT_WS(':', ITEM_SLNO, DOSAGE, REMOVED, " &
-            "IF(ITEM_SLNO = 3, CONCAT_WS(':', ITEM_CODE, US_CODE, VISIT_DATE), NULL)) ORDER BY ITEM_SLNO SEPARATOR '|') FROM ER_MEDICATION WHERE OPN_KEY = @p0", opn))
+        Assert.Equal("1:3:0|2:1:1|3:1:0:IT03:U001:2026-12-15:pt's own", Scalar("SELECT GROUP_CONCAT(CONCAT_WS(':', ITEM_SLNO, DOSAGE, REMOVED, " &
+            "IF(ITEM_SLNO = 3, CONCAT_WS(':', ITEM_CODE, US_CODE, VISIT_DATE, REMARKS), NULL)) ORDER BY ITEM_SLNO SEPARATOR '|') FROM ER_MEDICATION WHERE OPN_KEY = @p0", opn))
         Assert.Equal("1:1:KCl:U001", Scalar("SELECT GROUP_CONCAT(CONCAT_WS(':', SLNO, FLUID_CODE, ADDITIVES, USER_CODE)) FROM ER_INFUSION WHERE OPN_KEY = @p0", opn))
         Assert.Equal({"Paracetamol", "Cetirizine"}, page.Rows("rptItemSelection").Select(Function(r) r(2)))
         Assert.Contains("ShowSuccess()", page.Html)
+    End Sub
+
+    <Fact>
+    Public Sub SaveShowsTheFailureWhenTheMedicationsAreNotStored()
+        Dim page As New PageClient(NewVisit())
+        page.Post(page.Footer("rptItemSelection", "imgAdd"), MedicationTests.Paracetamol.Concat({"txtRemarks=" & New String("x"c, 501)}).ToArray())
+        page.Post(page.Footer("rptInsusion", "imgAdd"), InfusionTests.Saline).Post("btSave")
+        Assert.Contains("ShowError('Error','ERDoctorsNOtes.aspx, Failed to save Data')", page.Html)
+        Assert.DoesNotContain("ShowSuccess()", page.Html)
     End Sub
 
     <Fact>

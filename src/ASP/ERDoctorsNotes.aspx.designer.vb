@@ -113,9 +113,9 @@ Namespace ASP
             Me.WriteUTF8ResourceString(__w, 0, 625, True)
             parameterContainer.Controls(4).RenderControl(__w)
             Me.WriteUTF8ResourceString(__w, 625, 6987, True)
-            __w.Write(Request("DoCode"))
+            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("DoCode")))
             Me.WriteUTF8ResourceString(__w, 7612, 431, True)
-            __w.Write(Request("DoCode"))
+            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("DoCode")))
             Me.WriteUTF8ResourceString(__w, 8043, 8412, True)
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("pt_no")))
             __w.Write("' + '&VisitNo=' + '")
@@ -133,7 +133,7 @@ Namespace ASP
             __w.Write("' + '&VisitDate=' + '")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("VisitDate")))
             Me.WriteUTF8ResourceString(__w, 18502, 3786, True)
-            __w.Write(Request("VisitDate"))
+            __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("VisitDate")))
             Me.WriteUTF8ResourceString(__w, 22288, 1372, True)
         End Sub
 
