@@ -8,7 +8,6 @@ Partial Public Class emr_erdoctorsnotes_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control144() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim cell As New HtmlTableCell("td")
         cell.TemplateControl = Me
         cell.NoWrap = True
@@ -21,13 +20,11 @@ Partial Public Class emr_erdoctorsnotes_aspx
         input = __BuildControl__control145()
         parser.AddParsedSubObject(input)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                    "))
-        result = cell
-        Return result
+        Return cell
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control147() As Label
-        Dim result As Label
         Dim lbl As New Label()
         lbl.ApplyStyleSheetSkin(Me)
         CType(lbl, IAttributeAccessor).SetAttribute("name", "txtDoctor")
@@ -36,23 +33,19 @@ Partial Public Class emr_erdoctorsnotes_aspx
         CType(lbl, IAttributeAccessor).SetAttribute("Style", "width: 90%; text-align: left;")
         CType(lbl, IAttributeAccessor).SetAttribute("maxlength", "5")
         CType(lbl, IAttributeAccessor).SetAttribute("disabled", "disabled")
-        result = lbl
-        Return result
+        Return lbl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control148() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim hidden As New HtmlInputHidden()
         CType(hidden, IAttributeAccessor).SetAttribute("type", "hidden")
         hidden.ID = "hidFooterDrCode"
-        result = hidden
-        Return result
+        Return hidden
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control146() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim cell As New HtmlTableCell("td")
         cell.TemplateControl = Me
         cell.NoWrap = True
@@ -69,13 +62,11 @@ Partial Public Class emr_erdoctorsnotes_aspx
         hidden = __BuildControl__control148()
         parser.AddParsedSubObject(hidden)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                    "))
-        result = cell
-        Return result
+        Return cell
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control150() As Label
-        Dim result As Label
         Dim lbl As New Label()
         lbl.ApplyStyleSheetSkin(Me)
         CType(lbl, IAttributeAccessor).SetAttribute("name", "txtStarttime")
@@ -85,13 +76,11 @@ Partial Public Class emr_erdoctorsnotes_aspx
         CType(lbl, IAttributeAccessor).SetAttribute("Style", "width: 88%;")
         CType(lbl, IAttributeAccessor).SetAttribute("maxlength", "10")
         CType(lbl, IAttributeAccessor).SetAttribute("disabled", "disabled")
-        result = lbl
-        Return result
+        Return lbl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control149() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim cell As New HtmlTableCell("td")
         cell.TemplateControl = Me
         cell.NoWrap = True
@@ -103,13 +92,11 @@ Partial Public Class emr_erdoctorsnotes_aspx
         lbl = __BuildControl__control150()
         parser.AddParsedSubObject(lbl)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                    "))
-        result = cell
-        Return result
+        Return cell
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control152() As Label
-        Dim result As Label
         Dim lbl As New Label()
         lbl.ApplyStyleSheetSkin(Me)
         CType(lbl, IAttributeAccessor).SetAttribute("name", "txtEndtime")
@@ -119,13 +106,11 @@ Partial Public Class emr_erdoctorsnotes_aspx
         CType(lbl, IAttributeAccessor).SetAttribute("Style", "width: 88%;")
         CType(lbl, IAttributeAccessor).SetAttribute("maxlength", "10")
         CType(lbl, IAttributeAccessor).SetAttribute("disabled", "disabled")
-        result = lbl
-        Return result
+        Return lbl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control151() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim cell As New HtmlTableCell("td")
         cell.TemplateControl = Me
         cell.NoWrap = True
@@ -137,13 +122,11 @@ Partial Public Class emr_erdoctorsnotes_aspx
         lbl = __BuildControl__control152()
         parser.AddParsedSubObject(lbl)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                    "))
-        result = cell
-        Return result
+        Return cell
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control154() As Label
-        Dim result As Label
         Dim lbl As New Label()
         lbl.ApplyStyleSheetSkin(Me)
         CType(lbl, IAttributeAccessor).SetAttribute("name", "txtGivenBy")
@@ -153,13 +136,11 @@ Partial Public Class emr_erdoctorsnotes_aspx
         CType(lbl, IAttributeAccessor).SetAttribute("Style", "width: 95%;")
         CType(lbl, IAttributeAccessor).SetAttribute("maxlength", "10")
         CType(lbl, IAttributeAccessor).SetAttribute("disabled", "disabled")
-        result = lbl
-        Return result
+        Return lbl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control153() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim cell As New HtmlTableCell("td")
         cell.TemplateControl = Me
         cell.NoWrap = True
@@ -171,13 +152,11 @@ Partial Public Class emr_erdoctorsnotes_aspx
         lbl = __BuildControl__control154()
         parser.AddParsedSubObject(lbl)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                    "))
-        result = cell
-        Return result
+        Return cell
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control156() As Label
-        Dim result As Label
         Dim lbl As New Label()
         lbl.ApplyStyleSheetSkin(Me)
         CType(lbl, IAttributeAccessor).SetAttribute("name", "txtReviewdBy")
@@ -187,13 +166,11 @@ Partial Public Class emr_erdoctorsnotes_aspx
         CType(lbl, IAttributeAccessor).SetAttribute("Style", "width: 95%;")
         CType(lbl, IAttributeAccessor).SetAttribute("maxlength", "10")
         CType(lbl, IAttributeAccessor).SetAttribute("disabled", "disabled")
-        result = lbl
-        Return result
+        Return lbl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control155() As HtmlTableCell
-        Dim result As HtmlTableCell
         Dim cell As New HtmlTableCell("td")
         cell.TemplateControl = Me
         cell.NoWrap = True
@@ -205,24 +182,20 @@ Partial Public Class emr_erdoctorsnotes_aspx
         lbl = __BuildControl__control156()
         parser.AddParsedSubObject(lbl)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                    "))
-        result = cell
-        Return result
+        Return cell
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control157() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim hidden As New HtmlInputHidden()
         hidden.TemplateControl = Me
         CType(hidden, IAttributeAccessor).SetAttribute("type", "hidden")
         hidden.ID = "hidFootMrp"
-        result = hidden
-        Return result
+        Return hidden
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control158() As ImageButton
-        Dim result As ImageButton
         Dim button As New ImageButton()
         button.TemplateControl = Me
         button.ApplyStyleSheetSkin(Me)
@@ -232,24 +205,20 @@ Partial Public Class emr_erdoctorsnotes_aspx
         button.CssClass = "NewButton"
         button.ID = "imgAdd"
         button.ToolTip = "Add Item"
-        result = button
-        Return result
+        Return button
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control159() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim hidden As New HtmlInputHidden()
         hidden.TemplateControl = Me
         CType(hidden, IAttributeAccessor).SetAttribute("type", "hidden")
         hidden.ID = "hidFootItemSlno"
-        result = hidden
-        Return result
+        Return hidden
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control160() As ImageButton
-        Dim result As ImageButton
         Dim button As New ImageButton()
         button.TemplateControl = Me
         button.ApplyStyleSheetSkin(Me)
@@ -259,8 +228,7 @@ Partial Public Class emr_erdoctorsnotes_aspx
         button.ImageUrl = "../Img/boxclose.png"
         button.ToolTip = "Clear"
         button.CommandName = "ClearRow"
-        result = button
-        Return result
+        Return button
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -331,7 +299,6 @@ Partial Public Class emr_erdoctorsnotes_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlrptInsusion() As Repeater
-        Dim result As Repeater
         Dim repeater As New Repeater()
         rptInsusion = repeater
         repeater.TemplateControl = Me
@@ -339,39 +306,33 @@ Partial Public Class emr_erdoctorsnotes_aspx
         repeater.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control101))
         repeater.FooterTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control134))
         repeater.ID = "rptInsusion"
-        result = repeater
-        Return result
+        Return repeater
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlHidden5() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim hidden As New HtmlInputHidden()
         Hidden5 = hidden
         hidden.TemplateControl = Me
         CType(hidden, IAttributeAccessor).SetAttribute("type", "hidden")
         hidden.ID = "Hidden5"
         hidden.Value = "N"
-        result = hidden
-        Return result
+        Return hidden
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlHidden6() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim hidden As New HtmlInputHidden()
         Hidden6 = hidden
         hidden.TemplateControl = Me
         CType(hidden, IAttributeAccessor).SetAttribute("type", "hidden")
         hidden.ID = "Hidden6"
         hidden.Value = "N"
-        result = hidden
-        Return result
+        Return hidden
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlMsgDivInfusion() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim div As New HtmlGenericControl("div")
         MsgDivInfusion = div
         div.TemplateControl = Me
@@ -379,8 +340,7 @@ Partial Public Class emr_erdoctorsnotes_aspx
         CType(div, IAttributeAccessor).SetAttribute("class", "MsgDiv")
         Dim parser As IParserAccessor = div
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                            Need to give Complaints or Diagnosis before ER Medicines Entry" & vbCrLf & "                                        "))
-        result = div
-        Return result
+        Return div
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -410,22 +370,18 @@ Partial Public Class emr_erdoctorsnotes_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control162() As AsyncPostBackTrigger
-        Dim result As AsyncPostBackTrigger
         Dim trigger As New AsyncPostBackTrigger()
         trigger.ControlID = "btSave"
         trigger.EventName = "Click"
-        result = trigger
-        Return result
+        Return trigger
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control163() As AsyncPostBackTrigger
-        Dim result As AsyncPostBackTrigger
         Dim trigger As New AsyncPostBackTrigger()
         trigger.ControlID = "btnMedicationData"
         trigger.EventName = "ServerClick"
-        result = trigger
-        Return result
+        Return trigger
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -438,31 +394,26 @@ Partial Public Class emr_erdoctorsnotes_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlUpdatePanel4() As UpdatePanel
-        Dim result As UpdatePanel
         Dim panel As New UpdatePanel()
         UpdatePanel4 = panel
         panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control95))
         panel.ID = "UpdatePanel4"
         panel.UpdateMode = UpdatePanelUpdateMode.Conditional
         __BuildControl__control161(panel.Triggers)
-        result = panel
-        Return result
+        Return panel
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdnChanged() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim hidden As New HtmlInputHidden()
         hdnChanged = hidden
         CType(hidden, IAttributeAccessor).SetAttribute("type", "hidden")
         hidden.ID = "hdnChanged"
-        result = hidden
-        Return result
+        Return hidden
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtSave() As Button
-        Dim result As Button
         Dim saveButton As New Button()
         btSave = saveButton
         saveButton.ApplyStyleSheetSkin(Me)
@@ -470,26 +421,22 @@ Partial Public Class emr_erdoctorsnotes_aspx
         saveButton.CssClass = "NewButton"
         saveButton.Text = "Save[Alt+S]"
         CType(saveButton, IAttributeAccessor).SetAttribute("Style", "margin-right: 40px")
-        result = saveButton
-        Return result
+        Return saveButton
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtnMedicationData() As HtmlInputButton
-        Dim result As HtmlInputButton
         Dim inputButton As New HtmlInputButton()
         btnMedicationData = inputButton
         CType(inputButton, IAttributeAccessor).SetAttribute("type", "button")
         inputButton.ID = "btnMedicationData"
         inputButton.Value = "refresh"
         CType(inputButton, IAttributeAccessor).SetAttribute("style", "display: none")
-        result = inputButton
-        Return result
+        Return inputButton
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlform1() As HtmlForm
-        Dim result As HtmlForm
         Dim form As New HtmlForm()
         form1 = form
         form.ID = "form1"
@@ -546,8 +493,7 @@ Partial Public Class emr_erdoctorsnotes_aspx
         medicationButton = __BuildControlbtnMedicationData()
         parser.AddParsedSubObject(medicationButton)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        </div>" & vbCrLf & "    "))
-        result = form
-        Return result
+        Return form
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>

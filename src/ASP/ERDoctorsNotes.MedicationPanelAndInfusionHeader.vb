@@ -6,25 +6,21 @@ Namespace ASP
         ''' Each call builds a new control, so every footer instance gets its own hidden field.
         ''' </summary>
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control77() As System.Web.UI.HtmlControls.HtmlInputHidden
-            Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden()
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             ctrl.ID = "hidFootRoute"
             ' The ID is what FindControl on the footer item matches. A rename must be made
             ' wherever the field is looked up.
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control78() As System.Web.UI.HtmlControls.HtmlInputHidden
-            Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden()
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             ' This is the second hidden field in the route cell and is independent of
             ' hidFootRoute.
             ctrl.ID = "txtFootRouteCode"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         ''' <summary>
@@ -32,7 +28,6 @@ Namespace ASP
         ''' order fixes their position in the rendered cell.
         ''' </summary>
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control75() As System.Web.UI.HtmlControls.HtmlTableCell
-            Dim result As System.Web.UI.HtmlControls.HtmlTableCell
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlTableCell("td")
             ctrl.TemplateControl = Me
             ctrl.NoWrap = True
@@ -53,12 +48,10 @@ Namespace ASP
             hidden78 = __BuildControl__control78()
             parser.AddParsedSubObject(hidden78)
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control79() As System.Web.UI.HtmlControls.HtmlInputText
-            Dim result As System.Web.UI.HtmlControls.HtmlInputText
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputText()
             ctrl.TemplateControl = Me
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
@@ -72,22 +65,18 @@ Namespace ASP
             ' maxlength only limits typing in the browser. A posted value longer than 50 still
             ' arrives unchanged.
             ctrl.MaxLength = 50
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control80() As System.Web.UI.HtmlControls.HtmlInputHidden
-            Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden()
             ctrl.TemplateControl = Me
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             ctrl.ID = "hdnRemarks"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control82() As System.Web.UI.WebControls.Label
-            Dim result As System.Web.UI.WebControls.Label
             Dim ctrl As New System.Web.UI.WebControls.Label()
             ' The skin is applied before the other settings. Any value set afterwards overrides
             ' the stylesheet theme, so moving this call below them would reverse which one wins.
@@ -101,8 +90,7 @@ Namespace ASP
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "width: 96%;")
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("maxlength", "50")
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("disabled", "disabled")
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         ''' <summary>
@@ -110,7 +98,6 @@ Namespace ASP
         ''' The IDs are kept so server code can find each cell.
         ''' </summary>
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control81() As System.Web.UI.HtmlControls.HtmlTableCell
-            Dim result As System.Web.UI.HtmlControls.HtmlTableCell
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlTableCell("td")
             ctrl.TemplateControl = Me
             ctrl.NoWrap = True
@@ -123,12 +110,10 @@ Namespace ASP
             label82 = __BuildControl__control82()
             parser.AddParsedSubObject(label82)
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control84() As System.Web.UI.WebControls.Label
-            Dim result As System.Web.UI.WebControls.Label
             Dim ctrl As New System.Web.UI.WebControls.Label()
             ctrl.ApplyStyleSheetSkin(Me)
             ' The type attribute does not turn this span into an input either; it posts nothing
@@ -140,12 +125,10 @@ Namespace ASP
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "width: 88%;")
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("maxlength", "50")
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("disabled", "disabled")
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control83() As System.Web.UI.HtmlControls.HtmlTableCell
-            Dim result As System.Web.UI.HtmlControls.HtmlTableCell
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlTableCell("td")
             ctrl.TemplateControl = Me
             ctrl.NoWrap = True
@@ -157,12 +140,10 @@ Namespace ASP
             label84 = __BuildControl__control84()
             parser.AddParsedSubObject(label84)
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control86() As System.Web.UI.WebControls.Label
-            Dim result As System.Web.UI.WebControls.Label
             Dim ctrl As New System.Web.UI.WebControls.Label()
             ctrl.ApplyStyleSheetSkin(Me)
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("name", "txtRvwdBy")
@@ -171,12 +152,10 @@ Namespace ASP
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "width: 93%;")
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("maxlength", "50")
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("disabled", "disabled")
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control85() As System.Web.UI.HtmlControls.HtmlTableCell
-            Dim result As System.Web.UI.HtmlControls.HtmlTableCell
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlTableCell("td")
             ctrl.TemplateControl = Me
             ctrl.NoWrap = True
@@ -188,23 +167,19 @@ Namespace ASP
             label86 = __BuildControl__control86()
             parser.AddParsedSubObject(label86)
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control87() As System.Web.UI.HtmlControls.HtmlInputHidden
-            Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden()
             ctrl.TemplateControl = Me
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             ' This sits in the same cell as the add button and is rendered just before it.
             ctrl.ID = "hidFootMrp"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control88() As System.Web.UI.WebControls.ImageButton
-            Dim result As System.Web.UI.WebControls.ImageButton
             Dim ctrl As New System.Web.UI.WebControls.ImageButton()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
@@ -220,34 +195,28 @@ Namespace ASP
             ctrl.CssClass = "NewButton"
             ctrl.ID = "imgAdd"
             ctrl.ToolTip = "Add Item"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control89() As System.Web.UI.HtmlControls.HtmlInputHidden
-            Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden()
             ctrl.TemplateControl = Me
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             ' The two serial-number fields share the clear button's cell and are rendered before
             ' it.
             ctrl.ID = "hidFootItemSlno"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control90() As System.Web.UI.HtmlControls.HtmlInputHidden
-            Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden()
             ctrl.TemplateControl = Me
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             ctrl.ID = "hidFootSlno"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control91() As System.Web.UI.WebControls.ImageButton
-            Dim result As System.Web.UI.WebControls.ImageButton
             Dim ctrl As New System.Web.UI.WebControls.ImageButton()
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
@@ -259,8 +228,7 @@ Namespace ASP
             ' This bubbles to ItemCommand like the add button. "ClearRow" keeps the two actions
             ' apart, so it must differ from "AddRow".
             ctrl.CommandName = "ClearRow"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Sub __BuildControl__control61(ByVal __ctrl As System.Web.UI.Control)
@@ -367,7 +335,6 @@ Namespace ASP
         ''' method runs once for every footer created on data binding.
         ''' </summary>
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControlrptItemSelection() As System.Web.UI.WebControls.Repeater
-            Dim result As System.Web.UI.WebControls.Repeater
             Dim ctrl As New System.Web.UI.WebControls.Repeater()
             ' Panel content is instantiated once, so the page can keep a field for the repeater
             ' and the hidden flags. Controls inside the repeater templates get no field and have
@@ -382,12 +349,10 @@ Namespace ASP
             ' rendered.
             ctrl.FooterTemplate = New System.Web.UI.CompiledTemplateBuilder(New System.Web.UI.BuildTemplateMethod(AddressOf __BuildControl__control61))
             ctrl.ID = "rptItemSelection"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControlhidPending() As System.Web.UI.HtmlControls.HtmlInputHidden
-            Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden()
             hidPending = ctrl
             ctrl.TemplateControl = Me
@@ -396,12 +361,10 @@ Namespace ASP
             ' The value is "N" on the first render. On a postback the posted value replaces it
             ' while post data is loaded, so the flag keeps whatever the browser last held.
             ctrl.Value = "N"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControlhidSave() As System.Web.UI.HtmlControls.HtmlInputHidden
-            Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden()
             hidSave = ctrl
             ctrl.TemplateControl = Me
@@ -410,12 +373,10 @@ Namespace ASP
             ' This flag has the same "N" default as hidPending but is a separate field. Nothing
             ' here sets one from the other.
             ctrl.Value = "N"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControlMsgDiv() As System.Web.UI.HtmlControls.HtmlGenericControl
-            Dim result As System.Web.UI.HtmlControls.HtmlGenericControl
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlGenericControl("div")
             MsgDiv = ctrl
             ctrl.TemplateControl = Me
@@ -425,8 +386,7 @@ Namespace ASP
             ' The message text is fixed here. Because the div is in the panel, it is re-rendered
             ' whenever updPanel1 refreshes.
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            Need to give Complaints or Diagnosis before ER Medicines Entry" & vbCrLf & "                                        "))
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         ''' <summary>
@@ -461,7 +421,6 @@ Namespace ASP
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control93() As System.Web.UI.AsyncPostBackTrigger
-            Dim result As System.Web.UI.AsyncPostBackTrigger
             Dim trigger As New System.Web.UI.AsyncPostBackTrigger()
             ' The panel looks this ID up when it loads. If no control with that ID can be found,
             ' the page throws, so renaming btSave requires changing this too.
@@ -469,19 +428,16 @@ Namespace ASP
             ' Click must be an event exposed by btSave; a different name fails when the trigger is
             ' set up.
             trigger.EventName = "Click"
-            result = trigger
-            Return result
+            Return trigger
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control94() As System.Web.UI.AsyncPostBackTrigger
-            Dim result As System.Web.UI.AsyncPostBackTrigger
             Dim trigger As New System.Web.UI.AsyncPostBackTrigger()
             trigger.ControlID = "btnMedicationData"
             ' ServerClick is the server event name of HTML button controls. btnMedicationData must
             ' expose an event with exactly this name.
             trigger.EventName = "ServerClick"
-            result = trigger
-            Return result
+            Return trigger
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Sub __BuildControl__control92(ByVal __ctrl As System.Web.UI.UpdatePanelTriggerCollection)
@@ -494,7 +450,6 @@ Namespace ASP
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControlupdPanel1() As System.Web.UI.UpdatePanel
-            Dim result As System.Web.UI.UpdatePanel
             Dim ctrl As New System.Web.UI.UpdatePanel()
             updPanel1 = ctrl
             ctrl.ContentTemplate = New System.Web.UI.CompiledTemplateBuilder(New System.Web.UI.BuildTemplateMethod(AddressOf __BuildControl__control10))
@@ -504,26 +459,22 @@ Namespace ASP
             ' postbacks leave it as it was.
             ctrl.UpdateMode = System.Web.UI.UpdatePanelUpdateMode.Conditional
             __BuildControl__control92(ctrl.Triggers)
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         ''' <summary>
         ''' This field has no initial value, so an unposted first render sends it empty.
         ''' </summary>
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControlhdnInfEdit() As System.Web.UI.HtmlControls.HtmlInputHidden
-            Dim result As System.Web.UI.HtmlControls.HtmlInputHidden
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden()
             hdnInfEdit = ctrl
             ctrl.TemplateControl = Me
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
             ctrl.ID = "hdnInfEdit"
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control97() As System.Web.UI.HtmlControls.HtmlTableCell
-            Dim result As System.Web.UI.HtmlControls.HtmlTableCell
             ' The "th" tag makes this a header cell. Align and the inline width are rendered as
             ' given.
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlTableCell("th")
@@ -533,12 +484,10 @@ Namespace ASP
             ctrl.ID = "tdStartTimeHdr"
             Dim parser As System.Web.UI.IParserAccessor = ctrl
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("Start Time" & vbCrLf & "                                                        "))
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control98() As System.Web.UI.HtmlControls.HtmlTableCell
-            Dim result As System.Web.UI.HtmlControls.HtmlTableCell
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlTableCell("th")
             ctrl.TemplateControl = Me
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 7%")
@@ -546,12 +495,10 @@ Namespace ASP
             ctrl.ID = "tdEndTimeHdr"
             Dim parser As System.Web.UI.IParserAccessor = ctrl
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("End Time" & vbCrLf & "                                                        "))
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control99() As System.Web.UI.HtmlControls.HtmlTableCell
-            Dim result As System.Web.UI.HtmlControls.HtmlTableCell
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlTableCell("th")
             ctrl.TemplateControl = Me
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 15%")
@@ -559,12 +506,10 @@ Namespace ASP
             ctrl.ID = "tdGvnByHdr"
             Dim parser As System.Web.UI.IParserAccessor = ctrl
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("GivenBy" & vbCrLf & "                                                        "))
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control100() As System.Web.UI.HtmlControls.HtmlTableCell
-            Dim result As System.Web.UI.HtmlControls.HtmlTableCell
             Dim ctrl As New System.Web.UI.HtmlControls.HtmlTableCell("th")
             ctrl.TemplateControl = Me
             CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 15%")
@@ -572,8 +517,7 @@ Namespace ASP
             ctrl.ID = "tdChkdByHdr"
             Dim parser As System.Web.UI.IParserAccessor = ctrl
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl("Reviewed By" & vbCrLf & "                                                        "))
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
         ''' <summary>
@@ -601,7 +545,6 @@ Namespace ASP
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()> Private Function __BuildControl__control102() As System.Web.UI.DataBoundLiteralControl
-            Dim result As System.Web.UI.DataBoundLiteralControl
             ' The two arguments are six static strings and five data-bound values. Rendering
             ' alternates them: static 0, bound 0, static 1, bound 1, and so on up to static 5.
             ' Adding a column means raising both counts and setting its static string at the
@@ -619,8 +562,7 @@ Namespace ASP
             ' The five bound values exist only after this control is data bound. Rendered without
             ' a DataBind call, only the static strings appear.
             AddHandler ctrl.DataBinding, AddressOf __DataBind__control102
-            result = ctrl
-            Return result
+            Return ctrl
         End Function
 
     End Class
