@@ -247,7 +247,7 @@ Public Class EMR_ERDoctorsNotes
                     erInfDto.OrderTime = CType(.Items(i).FindControl("hidOrderTime"), HtmlControls.HtmlInputHidden).Value
                     erInfDto.FluidCode = Val(CType(.Items(i).FindControl("hidFluidCode"), HtmlControls.HtmlInputHidden).Value)
                     erInfDto.OrderedDR = Request("DoCode")
-                    erInfDto.UserCode = CType(Session("UserCode"), String)
+                    erInfDto.UserCode = Session("UserCode")
                     erInfDto.InfTime = CType(.Items(i).FindControl("hidInfTime"), HtmlControls.HtmlInputHidden).Value
                     erInfDto.Additives = CType(.Items(i).FindControl("hidAdditives"), HtmlControls.HtmlInputHidden).Value
 

@@ -41,7 +41,7 @@ Namespace ASP
         Private Function __BuildControl__control3() As HtmlTitle
             Dim __ctrl As HtmlTitle
             __ctrl = New HtmlTitle()
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(New LiteralControl("ER Dotors Notes"))
             Return __ctrl
         End Function
@@ -91,7 +91,7 @@ Namespace ASP
             __ctrl = New HtmlHead("head")
             Dim __title As HtmlTitle = Me.__BuildControl__control3()
             Dim __link1, __link2, __link3, __link4 As HtmlLink
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(__title)
             __link1 = Me.__BuildControl__control4()
             __parser.AddParsedSubObject(__link1)
@@ -190,7 +190,7 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control8(ByVal __ctrl As Control)
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
             __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(23660, 555, True))
         End Sub
@@ -208,7 +208,7 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control9(ByVal __ctrl As Control)
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(24215, 551, True))
         End Sub
 
@@ -278,7 +278,7 @@ Namespace ASP
             __ctrl.Align = "center"
             __ctrl.NoWrap = True
             __ctrl.ID = "tdRouteHdr"
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(New LiteralControl("Dosage" & vbCrLf & "                                                        "))
             Return __ctrl
         End Function
@@ -292,7 +292,7 @@ Namespace ASP
             __ctrl.Align = "left"
             __ctrl.NoWrap = True
             __ctrl.ID = "Th1"
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(New LiteralControl("Unit" & vbCrLf & "                                                        "))
             Return __ctrl
         End Function
@@ -306,7 +306,7 @@ Namespace ASP
             __ctrl.Align = "left"
             __ctrl.NoWrap = True
             __ctrl.ID = "tdDosageHdr"
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(New LiteralControl("Route" & vbCrLf & "                                                        "))
             Return __ctrl
         End Function
@@ -320,7 +320,7 @@ Namespace ASP
             __ctrl.Align = "left"
             __ctrl.NoWrap = True
             __ctrl.ID = "Th2"
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(New LiteralControl("Remarks" & vbCrLf & "                                                        "))
             Return __ctrl
         End Function
@@ -334,7 +334,7 @@ Namespace ASP
             __ctrl.Align = "left"
             __ctrl.ID = "thhideHeader"
             CType(__ctrl, IAttributeAccessor).SetAttribute("class", "hidclm")
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(New LiteralControl("Given By" & vbCrLf & "                                                        "))
             Return __ctrl
         End Function
@@ -348,7 +348,7 @@ Namespace ASP
             __ctrl.Align = "left"
             __ctrl.ID = "thhideHeader1"
             CType(__ctrl, IAttributeAccessor).SetAttribute("class", "hidclm")
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(New LiteralControl("Time Given" & vbCrLf & "                                                        "))
             Return __ctrl
         End Function
@@ -362,7 +362,7 @@ Namespace ASP
             __ctrl.Align = "left"
             __ctrl.ID = "thhideHeader2"
             CType(__ctrl, IAttributeAccessor).SetAttribute("class", "hidclm")
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(New LiteralControl("Reviewed By" & vbCrLf & "                                                        "))
             Return __ctrl
         End Function
@@ -370,7 +370,7 @@ Namespace ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control11(ByVal __ctrl As Control)
             Dim __cell1, __cell2, __cell3, __cell4, __cell5, __cell6, __cell7 As HtmlTableCell
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(24766, 1101, True))
             __cell1 = Me.__BuildControl__control12()
             __parser.AddParsedSubObject(__cell1)
@@ -447,7 +447,7 @@ Namespace ASP
             CType(__ctrl, IAttributeAccessor).SetAttribute("style", "text-align: center;")
             __ctrl.ID = "tdDosageItem"
             Dim __literal As DataBoundLiteralControl = Me.__BuildControl__control22()
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(__literal)
             Return __ctrl
         End Function
@@ -478,7 +478,7 @@ Namespace ASP
             CType(__ctrl, IAttributeAccessor).SetAttribute("style", "text-align: left;")
             __ctrl.ID = "td1"
             Dim __literal As DataBoundLiteralControl = Me.__BuildControl__control24()
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(__literal)
             Return __ctrl
         End Function
@@ -508,7 +508,7 @@ Namespace ASP
             __ctrl.NoWrap = True
             __ctrl.ID = "tdRouteItem"
             Dim __literal As DataBoundLiteralControl = Me.__BuildControl__control26()
-            Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim __parser As IParserAccessor = __ctrl
             __parser.AddParsedSubObject(__literal)
             Return __ctrl
         End Function

@@ -102,7 +102,7 @@ Partial Class emr_erdoctorsnotes_aspx
         __ctrl.NoWrap = True
         __ctrl.ID = "tdStartTimeItem"
 
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
 
         __parser.AddParsedSubObject(__BuildControl__control125())
 
@@ -144,7 +144,7 @@ Partial Class emr_erdoctorsnotes_aspx
         __ctrl.NoWrap = True
         __ctrl.ID = "tdEndTimeItem"
 
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
 
         __parser.AddParsedSubObject(__BuildControl__control127())
 
@@ -189,7 +189,7 @@ Partial Class emr_erdoctorsnotes_aspx
         __ctrl.NoWrap = True
         __ctrl.ID = "tdGvnByItem"
 
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
 
         __parser.AddParsedSubObject(__BuildControl__control129())
 
@@ -231,7 +231,7 @@ Partial Class emr_erdoctorsnotes_aspx
         __ctrl.NoWrap = True
         __ctrl.ID = "tdChkdByItem"
 
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
 
         __parser.AddParsedSubObject(__BuildControl__control131())
 
@@ -276,7 +276,7 @@ Partial Class emr_erdoctorsnotes_aspx
         ' The edit button shows only while GIVENBY is a database null. Any stored value, even an
         ' empty string, hides it, so once a giver is recorded the order can no longer be edited
         ' from this row.
-        __ctrl.Visible = CBool(IIf(IsDBNull(Container.DataItem("GIVENBY")), True, False))
+        __ctrl.Visible = IsDBNull(Container.DataItem("GIVENBY"))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -310,7 +310,7 @@ Partial Class emr_erdoctorsnotes_aspx
         ' This uses the same test as the edit button, so delete and edit always appear or
         ' disappear together for a row. Keep the two conditions identical, or a given order could
         ' be deleted but not edited, or the other way round.
-        __ctrl.Visible = CBool(IIf(IsDBNull(Container.DataItem("GIVENBY")), True, False))
+        __ctrl.Visible = IsDBNull(Container.DataItem("GIVENBY"))
     End Sub
 
     ''' <summary>
@@ -321,7 +321,7 @@ Partial Class emr_erdoctorsnotes_aspx
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control101(ByVal __ctrl As System.Web.UI.Control)
 
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
 
         __parser.AddParsedSubObject(__BuildControl__control102())
         __parser.AddParsedSubObject(__BuildControl__control103())
@@ -431,7 +431,7 @@ Partial Class emr_erdoctorsnotes_aspx
         ' Request searches the query string, form, cookies and server variables for VisitDate. If
         ' none holds it, Request returns Nothing and ToString throws during data binding, so the
         ' page must be opened with VisitDate present.
-        __ctrl.Value = Convert.ToString(Request("VisitDate").ToString(), System.Globalization.CultureInfo.CurrentCulture)
+        __ctrl.Value = Request("VisitDate").ToString()
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -526,7 +526,7 @@ Partial Class emr_erdoctorsnotes_aspx
         __ctrl.Width = "15%"
         __ctrl.ID = "tdFluidTypeFtr"
 
-        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim __parser As System.Web.UI.IParserAccessor = __ctrl
 
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control138())

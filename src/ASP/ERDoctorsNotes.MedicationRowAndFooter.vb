@@ -223,10 +223,9 @@ Namespace ASP
             ' Slno travels as a string in CommandArgument. It identifies which dose row the
             ' command acts on, so it must be unique per row.
             target.CommandArgument = Convert.ToString(Container.DataItem("Slno"), CultureInfo.CurrentCulture)
-            ' Same result as IsDBNull(GIVENBY). The button shows only while no one has recorded
-            ' giving the dose; once GIVENBY has a value, the row can no longer be edited from
-            ' here.
-            target.Visible = CBool(IIf(IsDBNull(Container.DataItem("GIVENBY")), True, False))
+            ' The button shows only while no one has recorded giving the dose; once GIVENBY has
+            ' a value, the row can no longer be edited from here.
+            target.Visible = IsDBNull(Container.DataItem("GIVENBY"))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -265,7 +264,7 @@ Namespace ASP
             target.CommandArgument = Convert.ToString(Container.DataItem("Slno"), CultureInfo.CurrentCulture)
             ' Uses the same rule as the edit button, so a given dose has neither edit nor delete.
             ' Changing one rule without the other leaves a row with only one of the two actions.
-            target.Visible = CBool(IIf(IsDBNull(Container.DataItem("GIVENBY")), True, False))
+            target.Visible = IsDBNull(Container.DataItem("GIVENBY"))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -356,7 +355,7 @@ Namespace ASP
             ' VisitDate must be present in one of the request collections. When it is absent,
             ' Request returns Nothing and the ToString call throws NullReferenceException during
             ' binding.
-            target.Value = Convert.ToString(Request("VisitDate").ToString(), CultureInfo.CurrentCulture)
+            target.Value = Request("VisitDate").ToString()
         End Sub
 
         <DebuggerNonUserCode()>

@@ -52,7 +52,7 @@ Partial Public Class emr_erdoctorsnotes_aspx
         Dim container As Global.System.Web.UI.DataBoundLiteralControl
         container = Me.__BuildControl__control28()
         Dim parser As Global.System.Web.UI.IParserAccessor
-        parser = CType(ctrl, Global.System.Web.UI.IParserAccessor)
+        parser = ctrl
         parser.AddParsedSubObject(container)
         Return ctrl
     End Function
@@ -103,7 +103,7 @@ Partial Public Class emr_erdoctorsnotes_aspx
         Dim container As Global.System.Web.UI.DataBoundLiteralControl
         container = Me.__BuildControl__control31()
         Dim parser As Global.System.Web.UI.IParserAccessor
-        parser = CType(ctrl, Global.System.Web.UI.IParserAccessor)
+        parser = ctrl
         parser.AddParsedSubObject(container)
         Return ctrl
     End Function
