@@ -43,9 +43,9 @@ Partial Class emr_erdoctorsnotes_aspx
         __ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
         __ctrl.TemplateControl = Me
-        __ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    </td>" & Global.Microsoft.VisualBasic.ChrW(13) & _
-                Global.Microsoft.VisualBasic.ChrW(10) & "                                                    <td nowrap>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        ")
-        __ctrl.SetStaticString(1, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    </td>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    ")
+        __ctrl.SetStaticString(0, vbCrLf & vbCrLf & "                                                    </td>" & vbCrLf & _
+                "                                                    <td nowrap>" & vbCrLf & "                                                        ")
+        __ctrl.SetStaticString(1, vbCrLf & "                                                    </td>" & vbCrLf & "                                                    ")
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBind__control123
 
         Return __ctrl
@@ -70,8 +70,8 @@ Partial Class emr_erdoctorsnotes_aspx
 
         __ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
-        __ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        ")
-        __ctrl.SetStaticString(1, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    ")
+        __ctrl.SetStaticString(0, vbCrLf & "                                                        ")
+        __ctrl.SetStaticString(1, vbCrLf & "                                                        " & vbCrLf & "                                                    ")
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBind__control125
 
         Return __ctrl
@@ -116,8 +116,8 @@ Partial Class emr_erdoctorsnotes_aspx
 
         __ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
-        __ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        ")
-        __ctrl.SetStaticString(1, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    ")
+        __ctrl.SetStaticString(0, vbCrLf & "                                                        ")
+        __ctrl.SetStaticString(1, vbCrLf & "                                                        " & vbCrLf & "                                                    ")
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBind__control127
 
         Return __ctrl
@@ -158,9 +158,9 @@ Partial Class emr_erdoctorsnotes_aspx
 
         __ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
-        __ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        " & Global.Microsoft.VisualBasic.ChrW(13) & _
-                Global.Microsoft.VisualBasic.ChrW(10) & "                                                        ")
-        __ctrl.SetStaticString(1, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                       " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    ")
+        __ctrl.SetStaticString(0, vbCrLf & "                                                        " & vbCrLf & _
+                "                                                        ")
+        __ctrl.SetStaticString(1, vbCrLf & "                                                       " & vbCrLf & "                                                    ")
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBind__control129
 
         Return __ctrl
@@ -203,8 +203,8 @@ Partial Class emr_erdoctorsnotes_aspx
 
         __ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
-        __ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        ")
-        __ctrl.SetStaticString(1, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    ")
+        __ctrl.SetStaticString(0, vbCrLf & "                                                        ")
+        __ctrl.SetStaticString(1, vbCrLf & "                                                    ")
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBind__control131
 
         Return __ctrl
@@ -327,64 +327,64 @@ Partial Class emr_erdoctorsnotes_aspx
         __parser.AddParsedSubObject(__BuildControl__control103())
         __parser.AddParsedSubObject(__BuildControl__control104())
         __parser.AddParsedSubObject(__BuildControl__control105())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control106())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control107())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control108())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control109())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control110())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control111())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control112())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control113())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control114())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control115())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control116())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control117())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control118())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control119())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control120())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control121())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         ' The hidden order time is emitted before the literal that closes the current cell. It
         ' therefore ends up at the end of the preceding cell rather than in a cell of its own, and
         ' reordering these two calls would move it into the doctor cell.
         __parser.AddParsedSubObject(__BuildControl__control122())
         __parser.AddParsedSubObject(__BuildControl__control123())
         __parser.AddParsedSubObject(__BuildControl__control124())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         __parser.AddParsedSubObject(__BuildControl__control126())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         __parser.AddParsedSubObject(__BuildControl__control128())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         __parser.AddParsedSubObject(__BuildControl__control130())
         ' This literal opens the right-aligned cell that holds the edit button. The matching close
         ' comes in the literal after the button.
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    <td align=""ri" & _
-                "ght"" nowrap>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & vbCrLf & "                                                    <td align=""ri" & _
+                "ght"" nowrap>" & vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control132())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    </td>" & _
-                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    <td nowrap>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                   " & _
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & vbCrLf & "                                                    </td>" & _
+                vbCrLf & "                                                    <td nowrap>" & vbCrLf & "                                   " & _
                 "                     "))
         __parser.AddParsedSubObject(__BuildControl__control133())
         ' This closing literal ends the delete cell and the whole row. Any control added after it
         ' would render outside the table row.
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    </td>" & _
-                Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                </tr>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & vbCrLf & "                                                    </td>" & _
+                vbCrLf & "                                                </tr>" & vbCrLf & "                                            "))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -528,13 +528,13 @@ Partial Class emr_erdoctorsnotes_aspx
 
         Dim __parser As System.Web.UI.IParserAccessor = __ctrl
 
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control138())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control139())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        "))
         __parser.AddParsedSubObject(__BuildControl__control140())
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
 
         Return __ctrl
     End Function

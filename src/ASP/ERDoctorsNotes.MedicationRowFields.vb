@@ -13,8 +13,8 @@ Partial Public Class emr_erdoctorsnotes_aspx
         Dim ctrl As Global.System.Web.UI.DataBoundLiteralControl
 
         ctrl = New Global.System.Web.UI.DataBoundLiteralControl(2, 1)
-        ctrl.SetStaticString(0, Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        ")
-        ctrl.SetStaticString(1, Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    ")
+        ctrl.SetStaticString(0, vbCrLf & "                                                        ")
+        ctrl.SetStaticString(1, vbCrLf & "                                                    ")
         AddHandler ctrl.DataBinding, New Global.System.EventHandler(AddressOf Me.__DataBind__control28)
         Return ctrl
     End Function
