@@ -293,7 +293,6 @@ Public Class EMR_ERDoctorsNotes
             Dim count As Integer = 0
             Dim itemSlno As Integer = 0
 
-            Dim strGenCode As String
             Dim medDt As DateTime
             Dim medTm As DateTime
 
@@ -486,7 +485,6 @@ Public Class EMR_ERDoctorsNotes
                                     If objDtNew.Select("ItemCode='" & CType(.FindControl("txtFootItemCode"), HtmlControls.HtmlInputHidden).Value & "'").Count = 0 Then
                                         CType(.FindControl("txtGeneric"), HtmlControls.HtmlInputText).Value = CType(rptItemSelection.Items(i).FindControl("hidGenericName"), HtmlControls.HtmlInputHidden).Value
 
-                                        strGenCode = CType(rptItemSelection.Items(i).FindControl("hidGenericCode"), HtmlControls.HtmlInputHidden).Value
                                         CType(.FindControl("txtFootGenericCode"), HtmlControls.HtmlInputHidden).Value = CType(rptItemSelection.Items(i).FindControl("hidGenericCode"), HtmlControls.HtmlInputHidden).Value
                                         CType(.FindControl("hidFootGeneric"), HtmlControls.HtmlInputHidden).Value = CType(rptItemSelection.Items(i).FindControl("hidGenericName"), HtmlControls.HtmlInputHidden).Value
                                         CType(.FindControl("txtMedicine"), HtmlControls.HtmlInputText).Value = CType(rptItemSelection.Items(i).FindControl("hidMedicineName"), HtmlControls.HtmlInputHidden).Value
@@ -709,8 +707,6 @@ Public Class EMR_ERDoctorsNotes
             Dim infDate As DateTime
             Dim infTime As DateTime
 
-            Dim fluidCode As String
-
             objDt.Columns.Add("SLNO")
             objDt.Columns.Add("InfTime")
 
@@ -885,7 +881,6 @@ Public Class EMR_ERDoctorsNotes
                                 With rptInsusion.Controls(rptInsusion.Controls.Count - 1).Controls(0)
 
                                     If objDt.Select("FluidCode='" & CType(.FindControl("hidFootFluidTypeCode"), HtmlControls.HtmlInputHidden).Value & "'").Count = 0 Then
-                                        fluidCode = CType(rptInsusion.Items(i).FindControl("hidFluidCode"), HtmlControls.HtmlInputHidden).Value
                                         CType(.FindControl("txtMedDate"), HtmlControls.HtmlInputText).Value = CType(rptInsusion.Items(i).FindControl("hidOrderDate"), HtmlControls.HtmlInputHidden).Value
                                         CType(.FindControl("txtMedTIme"), HtmlControls.HtmlInputText).Value = CType(rptInsusion.Items(i).FindControl("hidOrderTime"), HtmlControls.HtmlInputHidden).Value
                                         CType(.FindControl("txtFluidType"), HtmlControls.HtmlInputText).Value = CType(rptInsusion.Items(i).FindControl("hidFluidName"), HtmlControls.HtmlInputHidden).Value

@@ -49,11 +49,11 @@ Partial Public Class emr_erdoctorsnotes_aspx
         ctrl.NoWrap = True
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: left;")
         ctrl.ID = "td2"
-        Dim container As Global.System.Web.UI.DataBoundLiteralControl
-        container = Me.__BuildControl__control28()
+        Dim literal As Global.System.Web.UI.DataBoundLiteralControl
+        literal = Me.__BuildControl__control28()
         Dim parser As Global.System.Web.UI.IParserAccessor
         parser = ctrl
-        parser.AddParsedSubObject(container)
+        parser.AddParsedSubObject(literal)
         Return ctrl
     End Function
 
@@ -100,11 +100,11 @@ Partial Public Class emr_erdoctorsnotes_aspx
         ctrl = New Global.System.Web.UI.WebControls.Label()
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "lblGIvenby"
-        Dim container As Global.System.Web.UI.DataBoundLiteralControl
-        container = Me.__BuildControl__control31()
+        Dim literal As Global.System.Web.UI.DataBoundLiteralControl
+        literal = Me.__BuildControl__control31()
         Dim parser As Global.System.Web.UI.IParserAccessor
         parser = ctrl
-        parser.AddParsedSubObject(container)
+        parser.AddParsedSubObject(literal)
         Return ctrl
     End Function
 
