@@ -17,8 +17,7 @@ Partial Public Class emr_erdoctorsnotes_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Overrides Function GetTypeHashCode() As Integer
-        Dim hashCode As Integer = -1836308572
-        Return hashCode
+        Return -1836308572
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -35,8 +34,7 @@ Friend Class FastObjectFactory_app_web_erdoctorsnotes_aspx_24f97c27
     End Sub
 
     Public Shared Function Create_ASP_emr_erdoctorsnotes_aspx() As Object
-        Dim page As Object = New Global.ASP.emr_erdoctorsnotes_aspx()
-        Return page
+        Return New Global.ASP.emr_erdoctorsnotes_aspx()
     End Function
 End Class
 End Namespace
